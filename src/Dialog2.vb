@@ -1,0 +1,198 @@
+Imports System.Drawing.Printing
+
+Public Class Dialog2
+
+  Public ss As Boolean = False
+  Dim BI As Bitmap
+  Private os As Integer = 70, ps As Integer = 70
+  Public commod As Boolean = False
+  Dim xx As Integer = 0
+  Dim us As Integer = 0
+  Dim jol As New ListBox
+  Dim Mz As Integer = 65
+
+  Private Sub Dialog2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    For Each oo As String In Form1.ListBox1.Items
+      Dim myUsr As UserControl1 = New UserControl1
+      myUsr.Name = "mans" + xx.ToString
+      myUsr.AccessibleDescription = "mans" + xx.ToString
+      myUsr.PictureBox1.ImageLocation = oo
+      ' Drops the first five characters of the file name; a shorter name throws.
+      myUsr.Label1.Text = FileIO.FileSystem.GetName(oo).Remove(0, 5)
+      FlowLayoutPanel1.Controls.Add(myUsr)
+      FlowLayoutPanel1.Controls("mans" + xx.ToString).Tag = xx.ToString
+      xx = xx + 1
+    Next
+  End Sub
+
+  Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
+
+    Dim msg1 As Integer = 1
+
+    ' A thumbnail counts as selected when its AccessibleName is "b".
+    For Each xu As UserControl1 In FlowLayoutPanel1.Controls
+      If xu.AccessibleName = "b" Then
+        msg1 = 0
+      End If
+    Next
+
+    If msg1 = 0 Then
+      If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
+        PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
+        PrintDocument1.DocumentName = Label1.Text
+        For Each xu As UserControl1 In FlowLayoutPanel1.Controls
+          If xu.AccessibleName = "b" Then
+            ' Paths are queued in panel order, which becomes the page order.
+            jol.Items.Add(xu.PictureBox1.ImageLocation)
+          End If
+        Next
+        PrintDocument1.Print()
+      End If
+    Else
+      MsgBox("There is no photo(s) selected.", MsgBoxStyle.Information)
+    End If
+
+  End Sub
+
+  Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+
+    ' us is the index of the next photo in jol; each PrintPage call draws exactly one photo on one
+    ' page.
+    If us <> jol.Items.Count Then
+      Dim im As Bitmap = New Bitmap(jol.Items(us).ToString)
+
+      If im.Height <= e.PageBounds.Height And im.Width <= e.PageBounds.Width Then
+
+        Dim img1 As Int32 = im.Height
+        Dim img2 As Int32 = im.Width
+
+        If im.Height > im.Width Then ' princip to foto
+          ' The check above keeps the photo no taller than the page, so this count upward stops at
+          ' the page height.
+          While img1 <> e.PageBounds.Height ' forbetero
+            img1 = img1 + 1 ' axi
+          End While ' edw
+          ' Mz leaves a bottom margin below the top offset of 7. For a 1100-high page and an
+          ' 800x600 photo: 1035 high, ratio 1.29375, width 776, left edge 425 - 388 = 37.
+          img1 -= Mz
+          Dim thum As String = img1 / im.Height
+          img2 = im.Width * thum
+          Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
+          e.Graphics.DrawImage(im, So, 7, img2, img1)
+        End If
+
+        If im.Height = im.Width Then ' tetragono
+          While img1 <> e.PageBounds.Height ' forbetero
+            img1 = img1 + 1 ' axi
+          End While ' edw
+          img1 -= Mz
+          Dim thum As String = img1 / im.Height
+          img2 = im.Width * thum
+          Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
+          e.Graphics.DrawImage(im, So, 7, img2, img1)
+        End If
+
+        If im.Height < im.Width Then ' pano 90 
+          im.RotateFlip(RotateFlipType.Rotate90FlipNone) ' edw
+          ' RotateFlip swaps width and height, so both are read again after turning.
+          img1 = im.Height
+          img2 = im.Width
+          While img1 <> e.PageBounds.Height ' forbetero
+            img1 = img1 + 1 ' axi
+          End While ' edw
+          img1 -= Mz
+          Dim thum As String = img1 / im.Height
+          img2 = im.Width * thum
+          Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
+          e.Graphics.DrawImage(im, So, 7, img2, img1)
+        End If
+
+      Else
+
+        Dim img1 As Int32 = im.Height
+        Dim img2 As Int32 = im.Width
+
+        If im.Height > im.Width Then ' princip to foto
+          ' The photo is taller or wider than the page here; height is brought down to the page
+          ' height before the margin.
+          While img1 > e.PageBounds.Height ' forbetero
+            img1 = img1 - 1 ' axi
+          End While ' edw
+          img1 -= Mz
+          Dim thum As String = img1 / im.Height
+          img2 = im.Width * thum
+          Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
+          e.Graphics.DrawImage(im, So, 7, img2, img1)
+        End If
+
+        If im.Height = im.Width Then ' tetragono
+          While img1 > e.PageBounds.Height ' forbetero
+            img1 = img1 - 1 ' axi
+          End While ' edw
+          img1 -= Mz
+          Dim thum As String = img1 / im.Height
+          img2 = im.Width * thum
+          Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
+          e.Graphics.DrawImage(im, So, 7, img2, img1)
+        End If
+
+        If im.Height < im.Width Then ' pano 90 
+          im.RotateFlip(RotateFlipType.Rotate90FlipNone)
+          img1 = im.Height
+          img2 = im.Width
+          While img1 > e.PageBounds.Height ' forbetero
+            img1 = img1 - 1 ' axi
+          End While ' edw
+          img1 -= Mz
+          Dim thum As String = img1 / im.Height
+          img2 = im.Width * thum
+          Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
+          e.Graphics.DrawImage(im, So, 7, img2, img1)
+        End If
+      End If
+
+      ' More pages are requested only while another queued path remains after this one, so the job
+      ' ends on the last photo.
+      If us + 1 <> jol.Items.Count Then
+        e.HasMorePages = True
+      Else
+        e.HasMorePages = False
+      End If
+
+      us = us + 1
+
+    End If
+
+  End Sub
+
+  Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
+    ' Checked means sorting mode, with ss False.
+    If CheckBox1.Checked = True Then
+      ss = False
+      CheckBox1.Text = "Sorting Mode"
+    Else
+      ss = True
+      CheckBox1.Text = "Selecting Mode"
+    End If
+  End Sub
+
+  ''' <summary>
+  ''' A click on empty panel space clears every selection.
+  ''' </summary>
+  Public Sub FlowLayoutPanel1_Click() Handles FlowLayoutPanel1.Click
+    Dim obj As Object
+    For Each obj In FlowLayoutPanel1.Controls
+      If obj.AccessibleName = "b" Then
+        obj.AccessibleName = "a"
+        obj.AccessibleDefaultActionDescription = "z"
+        obj.che = False
+      End If
+    Next
+  End Sub
+
+  Private Sub FlowLayoutPanel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles FlowLayoutPanel1.Paint
+  End Sub
+
+  Private Sub FlowLayoutPanel1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FlowLayoutPanel1.SizeChanged
+  End Sub
+End Class
