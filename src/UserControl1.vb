@@ -1,0 +1,3 @@
+Public Class UserControl1
+
+End Class
