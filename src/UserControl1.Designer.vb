@@ -26,6 +26,7 @@ Partial Class UserControl1
     '
     'PictureBox1
     '
+    Me.PictureBox1.AllowDrop = True
     Me.PictureBox1.Dock = System.Windows.Forms.DockStyle.Fill
     Me.PictureBox1.Location = New System.Drawing.Point(4, 4)
     Me.PictureBox1.Name = "PictureBox1"
@@ -36,6 +37,7 @@ Partial Class UserControl1
     '
     'Label1
     '
+    Me.Label1.AllowDrop = True
     Me.Label1.AutoEllipsis = True
     Me.Label1.Dock = System.Windows.Forms.DockStyle.Bottom
     Me.Label1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -48,6 +50,7 @@ Partial Class UserControl1
     '
     'UserControl1
     '
+    Me.AllowDrop = True
     Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
     Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
     Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer), CType(CType(32, Byte), Integer))
