@@ -6,7 +6,7 @@ Imports WindowsApplication1
 Public Class Dialog2Tests
 
   ' A photo file of one colour, in a folder of its own.
-  Private Shared Function Photo(ByVal name As String, ByVal width As Integer, ByVal height As Integer, ByVal colour As Color) As String
+  Friend Shared Function Photo(ByVal name As String, ByVal width As Integer, ByVal height As Integer, ByVal colour As Color) As String
     Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
     IO.Directory.CreateDirectory(folder)
     Dim path = IO.Path.Combine(folder, name)
@@ -54,6 +54,29 @@ Public Class Dialog2Tests
     End Using
   End Sub
 
+  ' Raises a control's event as a click or a drop on it does.
+  Friend Shared Sub Raise(ByVal target As Control, ByVal name As String, ByVal e As EventArgs)
+    GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {e})
+  End Sub
+
+  ' Clicks Print..., answers the print dialog with OK, and returns the pages printed.
+  Private Shared Function Printed(ByVal dlg As Dialog2) As Bitmap()
+    Dim preview As New PreviewPrintController
+    dlg.PrintDocument1.PrintController = preview
+    Dim ok As New Timer With {.Interval = 200}
+    AddHandler ok.Tick, Sub()
+                          Dim box = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal)
+                          If box IsNot Nothing Then ok.Stop() : box.AcceptButton.PerformClick()
+                        End Sub
+    ok.Start()
+    dlg.Button16.PerformClick()
+    Return preview.GetPreviewPageInfo().Select(Function(p) CType(p.Image, Bitmap)).ToArray()
+  End Function
+
+  Private Shared Function Middle(ByVal page As Bitmap) As Integer
+    Return page.GetPixel(page.Width \ 2, page.Height \ 2).ToArgb()
+  End Function
+
   <Fact>
   Public Sub PrintPutsEachSelectedPhotoOnAPageInPanelOrder()
     Dim wide = Photo("IMG_0001-wide.png", 300, 200, Color.Red)
@@ -62,25 +85,56 @@ Public Class Dialog2Tests
       For Each t In Thumbs(dlg)
         t.AccessibleName = "b"
       Next
-      Dim preview As New PreviewPrintController
-      dlg.PrintDocument1.PrintController = preview
-      ' Answers the print dialog with OK once it shows.
-      Dim ok As New Timer With {.Interval = 200}
-      AddHandler ok.Tick, Sub()
-                            Dim box = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal)
-                            If box IsNot Nothing Then ok.Stop() : box.AcceptButton.PerformClick()
-                          End Sub
-      ok.Start()
-      dlg.Button16.PerformClick()
-      ok.Stop()
-
-      Dim pages = preview.GetPreviewPageInfo()
+      Dim pages = Printed(dlg)
       Assert.Equal(2, pages.Length)
-      Dim first As Bitmap = pages(0).Image, second As Bitmap = pages(1).Image
-      Assert.Equal(Color.Red.ToArgb(), first.GetPixel(first.Width \ 2, first.Height \ 2).ToArgb())
-      Assert.Equal(Color.Blue.ToArgb(), second.GetPixel(second.Width \ 2, second.Height \ 2).ToArgb())
+      Assert.Equal(Color.Red.ToArgb(), Middle(pages(0)))
+      Assert.Equal(Color.Blue.ToArgb(), Middle(pages(1)))
       ' Turned, the wide photo stands upright: the page's left edge stays blank.
-      Assert.NotEqual(Color.Red.ToArgb(), first.GetPixel(first.Width \ 30, first.Height \ 2).ToArgb())
+      Assert.NotEqual(Color.Red.ToArgb(), pages(0).GetPixel(pages(0).Width \ 30, pages(0).Height \ 2).ToArgb())
+    End Using
+  End Sub
+
+  <Fact>
+  Public Sub ClickSelectsAndUnselectsOnlyInSelectingMode()
+    Using dlg = Opened(Photo("IMG_0001-one.png", 20, 20, Color.Red))
+      Dim t = Thumbs(dlg)(0)
+      Raise(t.PictureBox1, "OnClick", EventArgs.Empty)
+      Assert.False(t.che)
+      dlg.CheckBox1.Checked = False
+      Assert.Equal("Selecting Mode", dlg.CheckBox1.Text)
+      Raise(t.PictureBox1, "OnClick", EventArgs.Empty)
+      Assert.Equal("b", t.AccessibleName)
+      Assert.True(t.che)
+      Raise(t.Label1, "OnClick", EventArgs.Empty)
+      Assert.Equal("a", t.AccessibleName)
+      Assert.False(t.che)
+      dlg.CheckBox1.Checked = True
+      Raise(t, "OnClick", EventArgs.Empty)
+      Assert.Equal("a", t.AccessibleName)
+    End Using
+  End Sub
+
+  <Fact>
+  Public Sub ClickOnEmptySpaceClearsEverySelection()
+    Using dlg = Opened(Photo("IMG_0001-one.png", 20, 20, Color.Red), Photo("IMG_0002-two.png", 20, 20, Color.Blue))
+      dlg.CheckBox1.Checked = False
+      For Each t In Thumbs(dlg)
+        Raise(t, "OnClick", EventArgs.Empty)
+      Next
+      Raise(dlg.FlowLayoutPanel1, "OnClick", EventArgs.Empty)
+      Assert.All(Thumbs(dlg), Sub(t) Assert.Equal({"a", "False"}, {t.AccessibleName, t.che.ToString}))
+    End Using
+  End Sub
+
+  <Fact>
+  Public Sub DropInSortingModeMovesThumbnailAndSoThePageOrder()
+    Using dlg = Opened(Photo("IMG_0001-red.png", 20, 30, Color.Red), Photo("IMG_0002-blue.png", 20, 30, Color.Blue))
+      Dim t = Thumbs(dlg)
+      t(0).AccessibleName = "b"
+      t(1).AccessibleName = "b"
+      Raise(t(0).PictureBox1, "OnDragDrop", New DragEventArgs(New DataObject(t(1)), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move))
+      Dim pages = Printed(dlg)
+      Assert.Equal({Color.Blue.ToArgb(), Color.Red.ToArgb()}, pages.Select(AddressOf Middle))
     End Using
   End Sub
 End Class
