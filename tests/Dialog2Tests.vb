@@ -63,13 +63,7 @@ Public Class Dialog2Tests
   Private Shared Function Printed(ByVal dlg As Dialog2) As Bitmap()
     Dim preview As New PreviewPrintController
     dlg.PrintDocument1.PrintController = preview
-    Dim ok As New Timer With {.Interval = 200}
-    AddHandler ok.Tick, Sub()
-                          Dim box = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal)
-                          If box IsNot Nothing Then ok.Stop() : box.AcceptButton.PerformClick()
-                        End Sub
-    ok.Start()
-    dlg.Button16.PerformClick()
+    Form1Tests.ClickAndAnswer(dlg.Button16, Sub(box) box.AcceptButton.PerformClick())
     Return preview.GetPreviewPageInfo().Select(Function(p) CType(p.Image, Bitmap)).ToArray()
   End Function
 

@@ -2,8 +2,8 @@ Imports WindowsApplication1
 
 Public Class Form1Tests
 
-  ' Clicks a button of Form1 and hands the modal box it opens to answer, once it shows.
-  Private Shared Sub ClickAndAnswer(ByVal button As Button, ByVal answer As Action(Of Form))
+  ' Clicks a button and hands the modal box it opens to answer, once it shows.
+  Friend Shared Sub ClickAndAnswer(ByVal button As Button, ByVal answer As Action(Of Form))
     Dim wait As New Timer With {.Interval = 200}
     AddHandler wait.Tick, Sub()
                             Dim box = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal)
