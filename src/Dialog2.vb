@@ -67,9 +67,9 @@ Public Class Dialog2
         Dim img2 As Int32 = im.Width
 
         If im.Height > im.Width Then ' princip to foto
-          ' The check above keeps the photo no taller than the page, so this count upward stops at
-          ' the page height.
-          While img1 <> e.PageBounds.Height ' forbetero
+          ' The check above keeps the photo no taller and no wider than the page, so this count upward
+          ' stops at the page height, or lower where the width would pass the page's width after Mz.
+          While img1 <> Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + Mz) ' forbetero
             img1 = img1 + 1 ' axi
           End While ' edw
           ' Mz leaves a bottom margin below the top offset of 7. For a 1100-high page and an
@@ -82,7 +82,7 @@ Public Class Dialog2
         End If
 
         If im.Height = im.Width Then ' tetragono
-          While img1 <> e.PageBounds.Height ' forbetero
+          While img1 <> Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + Mz) ' forbetero
             img1 = img1 + 1 ' axi
           End While ' edw
           img1 -= Mz
@@ -97,8 +97,9 @@ Public Class Dialog2
           ' RotateFlip swaps width and height, so both are read again after turning.
           img1 = im.Height
           img2 = im.Width
-          While img1 <> e.PageBounds.Height ' forbetero
-            img1 = img1 + 1 ' axi
+          ' Turned, the photo may stand taller than a landscape page, so the count goes either way.
+          While img1 <> Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + Mz) ' forbetero
+            img1 = img1 + Math.Sign(Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + Mz) - img1) ' axi
           End While ' edw
           img1 -= Mz
           Dim thum As String = img1 / im.Height
@@ -114,8 +115,8 @@ Public Class Dialog2
 
         If im.Height > im.Width Then ' princip to foto
           ' The photo is taller or wider than the page here; height is brought down to the page
-          ' height before the margin.
-          While img1 > e.PageBounds.Height ' forbetero
+          ' height, or lower where the width would pass the page's width, before the margin.
+          While img1 > Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + Mz) ' forbetero
             img1 = img1 - 1 ' axi
           End While ' edw
           img1 -= Mz
@@ -126,7 +127,7 @@ Public Class Dialog2
         End If
 
         If im.Height = im.Width Then ' tetragono
-          While img1 > e.PageBounds.Height ' forbetero
+          While img1 > Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + Mz) ' forbetero
             img1 = img1 - 1 ' axi
           End While ' edw
           img1 -= Mz
@@ -140,7 +141,7 @@ Public Class Dialog2
           im.RotateFlip(RotateFlipType.Rotate90FlipNone)
           img1 = im.Height
           img2 = im.Width
-          While img1 > e.PageBounds.Height ' forbetero
+          While img1 > Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + Mz) ' forbetero
             img1 = img1 - 1 ' axi
           End While ' edw
           img1 -= Mz
@@ -150,6 +151,7 @@ Public Class Dialog2
           e.Graphics.DrawImage(im, So, 7, img2, img1)
         End If
       End If
+      im.Dispose()
 
       ' More pages are requested only while another queued path remains after this one, so the job
       ' ends on the last photo.

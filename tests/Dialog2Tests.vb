@@ -75,16 +75,28 @@ Public Class Dialog2Tests
   Public Sub PrintPutsEachSelectedPhotoOnAPageInPanelOrder()
     Dim wide = Photo("IMG_0001-wide.png", 300, 200, Color.Red)
     Dim tall = Photo("IMG_0002-tall.png", 200, 300, Color.Blue)
-    Using dlg = Opened(wide, tall)
+    Dim square = Photo("IMG_0003-square.png", 200, 200, Color.Green)
+    Using dlg = Opened(wide, tall, square, Photo("IMG_0004-large.png", 2000, 2000, Color.Green))
       For Each t In Thumbs(dlg)
         t.AccessibleName = "b"
       Next
       Dim pages = Printed(dlg)
-      Assert.Equal(2, pages.Length)
+      Assert.Equal(4, pages.Length)
       Assert.Equal(Color.Red.ToArgb(), Middle(pages(0)))
       Assert.Equal(Color.Blue.ToArgb(), Middle(pages(1)))
       ' Turned, the wide photo stands upright: the page's left edge stays blank.
       Assert.NotEqual(Color.Red.ToArgb(), pages(0).GetPixel(pages(0).Width \ 30, pages(0).Height \ 2).ToArgb())
+      ' A square photo, smaller or larger than the page, takes the page's width and no more.
+      For Each page In pages.Skip(2)
+        Assert.Equal(Color.Green.ToArgb(), page.GetPixel(page.Width \ 50, page.Height \ 3).ToArgb())
+        Assert.NotEqual(Color.Green.ToArgb(), page.GetPixel(page.Width \ 50, page.Height * 9 \ 10).ToArgb())
+      Next
+    End Using
+    ' On a landscape page, a wide photo that fits the page is turned and brought down to its height.
+    Using dlg = Opened(Photo("IMG_0005-wide.png", 1000, 600, Color.Red))
+      Thumbs(dlg)(0).AccessibleName = "b"
+      dlg.PrintDocument1.DefaultPageSettings.PaperSize = New PaperSize("A4, landscape", 1169, 827)
+      Assert.Equal(Color.Red.ToArgb(), Middle(Printed(dlg).Single()))
     End Using
   End Sub
 
