@@ -2,26 +2,26 @@ Imports System.Drawing.Printing
 
 Public Class Dialog2
 
-  Public ss As Boolean = False
+  Public selectingMode As Boolean = False
   Dim BI As Bitmap
   Private os As Integer = 70, ps As Integer = 70
   Public commod As Boolean = False
-  Dim xx As Integer = 0
-  Dim us As Integer = 0
-  Dim jol As New ListBox
-  Dim Mz As Integer = 65
+  Dim thumbnailCount As Integer = 0
+  Dim nextPhoto As Integer = 0
+  Dim printQueue As New ListBox
+  Dim pageMargin As Integer = 65
 
   Private Sub Dialog2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
     For Each oo As String In Form1.ListBox1.Items
       Dim myUsr As UserControl1 = New UserControl1
-      myUsr.Name = "mans" + xx.ToString
-      myUsr.AccessibleDescription = "mans" + xx.ToString
+      myUsr.Name = "mans" + thumbnailCount.ToString
+      myUsr.AccessibleDescription = "mans" + thumbnailCount.ToString
       myUsr.PictureBox1.ImageLocation = oo
       ' Drops the first five characters of the file name; a shorter name throws.
       myUsr.Label1.Text = FileIO.FileSystem.GetName(oo).Remove(0, 5)
       FlowLayoutPanel1.Controls.Add(myUsr)
-      FlowLayoutPanel1.Controls("mans" + xx.ToString).Tag = xx.ToString
-      xx = xx + 1
+      FlowLayoutPanel1.Controls("mans" + thumbnailCount.ToString).Tag = thumbnailCount.ToString
+      thumbnailCount = thumbnailCount + 1
     Next
   End Sub
 
@@ -43,7 +43,7 @@ Public Class Dialog2
         For Each xu As UserControl1 In FlowLayoutPanel1.Controls
           If xu.AccessibleName = "b" Then
             ' Paths are queued in panel order, which becomes the page order.
-            jol.Items.Add(xu.PictureBox1.ImageLocation)
+            printQueue.Items.Add(xu.PictureBox1.ImageLocation)
           End If
         Next
         PrintDocument1.Print()
@@ -56,10 +56,10 @@ Public Class Dialog2
 
   Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
 
-    ' us is the index of the next photo in jol; each PrintPage call draws exactly one photo on one
-    ' page.
-    If us <> jol.Items.Count Then
-      Dim im As Bitmap = New Bitmap(jol.Items(us).ToString)
+    ' nextPhoto is the index of the next photo in printQueue; each PrintPage call draws exactly one
+    ' photo on one page.
+    If nextPhoto <> printQueue.Items.Count Then
+      Dim im As Bitmap = New Bitmap(printQueue.Items(nextPhoto).ToString)
 
       If im.Height <= e.PageBounds.Height And im.Width <= e.PageBounds.Width Then
 
@@ -68,13 +68,14 @@ Public Class Dialog2
 
         If im.Height > im.Width Then ' princip to foto
           ' The check above keeps the photo no taller and no wider than the page, so this count upward
-          ' stops at the page height, or lower where the width would pass the page's width after Mz.
-          While img1 <> Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + Mz) ' forbetero
+          ' stops at the page height, or lower where the width would pass the page's width after the
+          ' margin.
+          While img1 <> Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
             img1 = img1 + 1 ' axi
           End While ' edw
-          ' Mz leaves a bottom margin below the top offset of 7. For a 1100-high page and an
+          ' pageMargin leaves a bottom margin below the top offset of 7. For a 1100-high page and an
           ' 800x600 photo: 1035 high, ratio 1.29375, width 776, left edge 425 - 388 = 37.
-          img1 -= Mz
+          img1 -= pageMargin
           Dim thum As String = img1 / im.Height
           img2 = im.Width * thum
           Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
@@ -82,10 +83,10 @@ Public Class Dialog2
         End If
 
         If im.Height = im.Width Then ' tetragono
-          While img1 <> Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + Mz) ' forbetero
+          While img1 <> Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
             img1 = img1 + 1 ' axi
           End While ' edw
-          img1 -= Mz
+          img1 -= pageMargin
           Dim thum As String = img1 / im.Height
           img2 = im.Width * thum
           Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
@@ -98,10 +99,10 @@ Public Class Dialog2
           img1 = im.Height
           img2 = im.Width
           ' Turned, the photo may stand taller than a landscape page, so the count goes either way.
-          While img1 <> Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + Mz) ' forbetero
-            img1 = img1 + Math.Sign(Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + Mz) - img1) ' axi
+          While img1 <> Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
+            img1 = img1 + Math.Sign(Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) - img1) ' axi
           End While ' edw
-          img1 -= Mz
+          img1 -= pageMargin
           Dim thum As String = img1 / im.Height
           img2 = im.Width * thum
           Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
@@ -116,10 +117,10 @@ Public Class Dialog2
         If im.Height > im.Width Then ' princip to foto
           ' The photo is taller or wider than the page here; height is brought down to the page
           ' height, or lower where the width would pass the page's width, before the margin.
-          While img1 > Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + Mz) ' forbetero
+          While img1 > Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
             img1 = img1 - 1 ' axi
           End While ' edw
-          img1 -= Mz
+          img1 -= pageMargin
           Dim thum As String = img1 / im.Height
           img2 = im.Width * thum
           Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
@@ -127,10 +128,10 @@ Public Class Dialog2
         End If
 
         If im.Height = im.Width Then ' tetragono
-          While img1 > Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + Mz) ' forbetero
+          While img1 > Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
             img1 = img1 - 1 ' axi
           End While ' edw
-          img1 -= Mz
+          img1 -= pageMargin
           Dim thum As String = img1 / im.Height
           img2 = im.Width * thum
           Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
@@ -141,10 +142,10 @@ Public Class Dialog2
           im.RotateFlip(RotateFlipType.Rotate90FlipNone)
           img1 = im.Height
           img2 = im.Width
-          While img1 > Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + Mz) ' forbetero
+          While img1 > Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
             img1 = img1 - 1 ' axi
           End While ' edw
-          img1 -= Mz
+          img1 -= pageMargin
           Dim thum As String = img1 / im.Height
           img2 = im.Width * thum
           Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
@@ -155,25 +156,25 @@ Public Class Dialog2
 
       ' More pages are requested only while another queued path remains after this one, so the job
       ' ends on the last photo.
-      If us + 1 <> jol.Items.Count Then
+      If nextPhoto + 1 <> printQueue.Items.Count Then
         e.HasMorePages = True
       Else
         e.HasMorePages = False
       End If
 
-      us = us + 1
+      nextPhoto = nextPhoto + 1
 
     End If
 
   End Sub
 
   Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged
-    ' Checked means sorting mode, with ss False.
+    ' Checked means sorting mode, with selectingMode False.
     If CheckBox1.Checked = True Then
-      ss = False
+      selectingMode = False
       CheckBox1.Text = "Sorting Mode"
     Else
-      ss = True
+      selectingMode = True
       CheckBox1.Text = "Selecting Mode"
     End If
   End Sub

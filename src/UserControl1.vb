@@ -21,7 +21,7 @@ Public Class UserControl1
 
   ' In Selecting Mode a click selects the thumbnail and a second click unselects it.
   Private Sub UserControl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Click, PictureBox1.Click, Label1.Click
-    If CType(FindForm(), Dialog2).ss = False Then Exit Sub
+    If CType(FindForm(), Dialog2).selectingMode = False Then Exit Sub
     If che Then
       AccessibleName = "a"
       AccessibleDefaultActionDescription = "z"
@@ -34,7 +34,7 @@ Public Class UserControl1
 
   ' In Sorting Mode a thumbnail is dragged onto another to take its place.
   Private Sub UserControl1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown, PictureBox1.MouseDown, Label1.MouseDown
-    If CType(FindForm(), Dialog2).ss = False Then DoDragDrop(Me, DragDropEffects.Move)
+    If CType(FindForm(), Dialog2).selectingMode = False Then DoDragDrop(Me, DragDropEffects.Move)
   End Sub
 
   Private Sub UserControl1_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter, PictureBox1.DragEnter, Label1.DragEnter

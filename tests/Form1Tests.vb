@@ -46,9 +46,9 @@ Public Class Form1Tests
     Dim seen = ""
     ClickAndAnswer(main.Button2, Sub(box)
                                    Dim t = Dialog2Tests.Thumbs(box)
-                                   seen = t.Length & " thumbnails, ss " & CType(box, Dialog2).ss & ", " & t.Count(Function(x) x.che) & " selected"
+                                   seen = t.Length & " thumbnails, selectingMode " & CType(box, Dialog2).selectingMode & ", " & t.Count(Function(x) x.che) & " selected"
                                    box.Close()
                                  End Sub)
-    Assert.Equal("2 thumbnails, ss False, 0 selected", seen)
+    Assert.Equal("2 thumbnails, selectingMode False, 0 selected", seen)
   End Sub
 End Class
