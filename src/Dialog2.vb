@@ -12,14 +12,14 @@ Public Class Dialog2
   Dim pageMargin As Integer = 65
 
   Private Sub Dialog2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-    For Each oo As String In Form1.ListBox1.Items
-      Dim myUsr As UserControl1 = New UserControl1
-      myUsr.Name = "mans" + thumbnailCount.ToString
-      myUsr.AccessibleDescription = "mans" + thumbnailCount.ToString
-      myUsr.PictureBox1.ImageLocation = oo
+    For Each photoPath As String In Form1.ListBox1.Items
+      Dim thumbnail As UserControl1 = New UserControl1
+      thumbnail.Name = "mans" + thumbnailCount.ToString
+      thumbnail.AccessibleDescription = "mans" + thumbnailCount.ToString
+      thumbnail.PictureBox1.ImageLocation = photoPath
       ' Drops the first five characters of the file name; a shorter name throws.
-      myUsr.Label1.Text = FileIO.FileSystem.GetName(oo).Remove(0, 5)
-      FlowLayoutPanel1.Controls.Add(myUsr)
+      thumbnail.Label1.Text = FileIO.FileSystem.GetName(photoPath).Remove(0, 5)
+      FlowLayoutPanel1.Controls.Add(thumbnail)
       FlowLayoutPanel1.Controls("mans" + thumbnailCount.ToString).Tag = thumbnailCount.ToString
       thumbnailCount = thumbnailCount + 1
     Next
@@ -27,23 +27,23 @@ Public Class Dialog2
 
   Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
 
-    Dim msg1 As Integer = 1
+    Dim nothingSelected As Integer = 1
 
     ' A thumbnail counts as selected when its AccessibleName is "b".
-    For Each xu As UserControl1 In FlowLayoutPanel1.Controls
-      If xu.AccessibleName = "b" Then
-        msg1 = 0
+    For Each thumbnail As UserControl1 In FlowLayoutPanel1.Controls
+      If thumbnail.AccessibleName = "b" Then
+        nothingSelected = 0
       End If
     Next
 
-    If msg1 = 0 Then
+    If nothingSelected = 0 Then
       If PrintDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
         PrintDocument1.PrinterSettings = PrintDialog1.PrinterSettings
         PrintDocument1.DocumentName = Label1.Text
-        For Each xu As UserControl1 In FlowLayoutPanel1.Controls
-          If xu.AccessibleName = "b" Then
+        For Each thumbnail As UserControl1 In FlowLayoutPanel1.Controls
+          If thumbnail.AccessibleName = "b" Then
             ' Paths are queued in panel order, which becomes the page order.
-            printQueue.Items.Add(xu.PictureBox1.ImageLocation)
+            printQueue.Items.Add(thumbnail.PictureBox1.ImageLocation)
           End If
         Next
         PrintDocument1.Print()
