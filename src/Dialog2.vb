@@ -63,93 +63,93 @@ Public Class Dialog2
 
       If im.Height <= e.PageBounds.Height And im.Width <= e.PageBounds.Width Then
 
-        Dim img1 As Int32 = im.Height
-        Dim img2 As Int32 = im.Width
+        Dim photoHeight As Int32 = im.Height
+        Dim photoWidth As Int32 = im.Width
 
         If im.Height > im.Width Then ' princip to foto
           ' The check above keeps the photo no taller and no wider than the page, so this count upward
           ' stops at the page height, or lower where the width would pass the page's width after the
           ' margin.
-          While img1 <> Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
-            img1 = img1 + 1 ' axi
+          While photoHeight <> Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
+            photoHeight = photoHeight + 1 ' axi
           End While ' edw
           ' pageMargin leaves a bottom margin below the top offset of 7. For a 1100-high page and an
           ' 800x600 photo: 1035 high, ratio 1.29375, width 776, left edge 425 - 388 = 37.
-          img1 -= pageMargin
-          Dim thum As String = img1 / im.Height
-          img2 = im.Width * thum
-          Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
-          e.Graphics.DrawImage(im, So, 7, img2, img1)
+          photoHeight -= pageMargin
+          Dim ratio As String = photoHeight / im.Height
+          photoWidth = im.Width * ratio
+          Dim leftEdge As Int32 = e.PageBounds.Width / 2 - photoWidth / 2
+          e.Graphics.DrawImage(im, leftEdge, 7, photoWidth, photoHeight)
         End If
 
         If im.Height = im.Width Then ' tetragono
-          While img1 <> Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
-            img1 = img1 + 1 ' axi
+          While photoHeight <> Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
+            photoHeight = photoHeight + 1 ' axi
           End While ' edw
-          img1 -= pageMargin
-          Dim thum As String = img1 / im.Height
-          img2 = im.Width * thum
-          Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
-          e.Graphics.DrawImage(im, So, 7, img2, img1)
+          photoHeight -= pageMargin
+          Dim ratio As String = photoHeight / im.Height
+          photoWidth = im.Width * ratio
+          Dim leftEdge As Int32 = e.PageBounds.Width / 2 - photoWidth / 2
+          e.Graphics.DrawImage(im, leftEdge, 7, photoWidth, photoHeight)
         End If
 
         If im.Height < im.Width Then ' pano 90 
           im.RotateFlip(RotateFlipType.Rotate90FlipNone) ' edw
           ' RotateFlip swaps width and height, so both are read again after turning.
-          img1 = im.Height
-          img2 = im.Width
+          photoHeight = im.Height
+          photoWidth = im.Width
           ' Turned, the photo may stand taller than a landscape page, so the count goes either way.
-          While img1 <> Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
-            img1 = img1 + Math.Sign(Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) - img1) ' axi
+          While photoHeight <> Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
+            photoHeight = photoHeight + Math.Sign(Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) - photoHeight) ' axi
           End While ' edw
-          img1 -= pageMargin
-          Dim thum As String = img1 / im.Height
-          img2 = im.Width * thum
-          Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
-          e.Graphics.DrawImage(im, So, 7, img2, img1)
+          photoHeight -= pageMargin
+          Dim ratio As String = photoHeight / im.Height
+          photoWidth = im.Width * ratio
+          Dim leftEdge As Int32 = e.PageBounds.Width / 2 - photoWidth / 2
+          e.Graphics.DrawImage(im, leftEdge, 7, photoWidth, photoHeight)
         End If
 
       Else
 
-        Dim img1 As Int32 = im.Height
-        Dim img2 As Int32 = im.Width
+        Dim photoHeight As Int32 = im.Height
+        Dim photoWidth As Int32 = im.Width
 
         If im.Height > im.Width Then ' princip to foto
           ' The photo is taller or wider than the page here; height is brought down to the page
           ' height, or lower where the width would pass the page's width, before the margin.
-          While img1 > Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
-            img1 = img1 - 1 ' axi
+          While photoHeight > Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
+            photoHeight = photoHeight - 1 ' axi
           End While ' edw
-          img1 -= pageMargin
-          Dim thum As String = img1 / im.Height
-          img2 = im.Width * thum
-          Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
-          e.Graphics.DrawImage(im, So, 7, img2, img1)
+          photoHeight -= pageMargin
+          Dim ratio As String = photoHeight / im.Height
+          photoWidth = im.Width * ratio
+          Dim leftEdge As Int32 = e.PageBounds.Width / 2 - photoWidth / 2
+          e.Graphics.DrawImage(im, leftEdge, 7, photoWidth, photoHeight)
         End If
 
         If im.Height = im.Width Then ' tetragono
-          While img1 > Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
-            img1 = img1 - 1 ' axi
+          While photoHeight > Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
+            photoHeight = photoHeight - 1 ' axi
           End While ' edw
-          img1 -= pageMargin
-          Dim thum As String = img1 / im.Height
-          img2 = im.Width * thum
-          Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
-          e.Graphics.DrawImage(im, So, 7, img2, img1)
+          photoHeight -= pageMargin
+          Dim ratio As String = photoHeight / im.Height
+          photoWidth = im.Width * ratio
+          Dim leftEdge As Int32 = e.PageBounds.Width / 2 - photoWidth / 2
+          e.Graphics.DrawImage(im, leftEdge, 7, photoWidth, photoHeight)
         End If
 
         If im.Height < im.Width Then ' pano 90 
           im.RotateFlip(RotateFlipType.Rotate90FlipNone)
-          img1 = im.Height
-          img2 = im.Width
-          While img1 > Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
-            img1 = img1 - 1 ' axi
+          photoHeight = im.Height
+          photoWidth = im.Width
+          While photoHeight > Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) ' forbetero
+            photoHeight = photoHeight - 1 ' axi
           End While ' edw
-          img1 -= pageMargin
-          Dim thum As String = img1 / im.Height
-          img2 = im.Width * thum
-          Dim So As Int32 = e.PageBounds.Width / 2 - img2 / 2
-          e.Graphics.DrawImage(im, So, 7, img2, img1)
+          photoHeight -= pageMargin
+          Dim ratio As String = photoHeight / im.Height
+          photoWidth = im.Width * ratio
+          Dim leftEdge As Int32 = e.PageBounds.Width / 2 - photoWidth / 2
+          e.Graphics.DrawImage(im, leftEdge, 7, photoWidth, photoHeight)
         End If
       End If
       im.Dispose()
