@@ -76,7 +76,7 @@ Public Class Dialog2
           ' pageMargin leaves a bottom margin below the top offset of 7. For a 1100-high page and an
           ' 800x600 photo: 1035 high, ratio 1.29375, width 776, left edge 425 - 388 = 37.
           photoHeight -= pageMargin
-          Dim ratio As String = photoHeight / im.Height
+          Dim ratio As Double = photoHeight / im.Height
           photoWidth = im.Width * ratio
           Dim leftEdge As Int32 = e.PageBounds.Width / 2 - photoWidth / 2
           e.Graphics.DrawImage(im, leftEdge, 7, photoWidth, photoHeight)
@@ -87,7 +87,7 @@ Public Class Dialog2
             photoHeight = photoHeight + 1 ' axi
           End While ' edw
           photoHeight -= pageMargin
-          Dim ratio As String = photoHeight / im.Height
+          Dim ratio As Double = photoHeight / im.Height
           photoWidth = im.Width * ratio
           Dim leftEdge As Int32 = e.PageBounds.Width / 2 - photoWidth / 2
           e.Graphics.DrawImage(im, leftEdge, 7, photoWidth, photoHeight)
@@ -103,7 +103,7 @@ Public Class Dialog2
             photoHeight = photoHeight + Math.Sign(Math.Min(e.PageBounds.Height, e.PageBounds.Width * im.Height \ im.Width + pageMargin) - photoHeight) ' axi
           End While ' edw
           photoHeight -= pageMargin
-          Dim ratio As String = photoHeight / im.Height
+          Dim ratio As Double = photoHeight / im.Height
           photoWidth = im.Width * ratio
           Dim leftEdge As Int32 = e.PageBounds.Width / 2 - photoWidth / 2
           e.Graphics.DrawImage(im, leftEdge, 7, photoWidth, photoHeight)
@@ -121,7 +121,7 @@ Public Class Dialog2
             photoHeight = photoHeight - 1 ' axi
           End While ' edw
           photoHeight -= pageMargin
-          Dim ratio As String = photoHeight / im.Height
+          Dim ratio As Double = photoHeight / im.Height
           photoWidth = im.Width * ratio
           Dim leftEdge As Int32 = e.PageBounds.Width / 2 - photoWidth / 2
           e.Graphics.DrawImage(im, leftEdge, 7, photoWidth, photoHeight)
@@ -132,7 +132,7 @@ Public Class Dialog2
             photoHeight = photoHeight - 1 ' axi
           End While ' edw
           photoHeight -= pageMargin
-          Dim ratio As String = photoHeight / im.Height
+          Dim ratio As Double = photoHeight / im.Height
           photoWidth = im.Width * ratio
           Dim leftEdge As Int32 = e.PageBounds.Width / 2 - photoWidth / 2
           e.Graphics.DrawImage(im, leftEdge, 7, photoWidth, photoHeight)
@@ -146,7 +146,7 @@ Public Class Dialog2
             photoHeight = photoHeight - 1 ' axi
           End While ' edw
           photoHeight -= pageMargin
-          Dim ratio As String = photoHeight / im.Height
+          Dim ratio As Double = photoHeight / im.Height
           photoWidth = im.Width * ratio
           Dim leftEdge As Int32 = e.PageBounds.Width / 2 - photoWidth / 2
           e.Graphics.DrawImage(im, leftEdge, 7, photoWidth, photoHeight)
