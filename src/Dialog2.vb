@@ -188,7 +188,7 @@ Public Class Dialog2
       If obj.AccessibleName = "b" Then
         obj.AccessibleName = "a"
         obj.AccessibleDefaultActionDescription = "z"
-        obj.che = False
+        obj.Selected = False
       End If
     Next
   End Sub

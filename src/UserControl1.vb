@@ -5,7 +5,7 @@ Public Class UserControl1
   ''' <summary>
   ''' Selected or not: a selected thumbnail is framed in blue.
   ''' </summary>
-  Public Property che() As Boolean
+  Public Property Selected() As Boolean
     Get
       Return marked
     End Get
@@ -22,13 +22,13 @@ Public Class UserControl1
   ' In Selecting Mode a click selects the thumbnail and a second click unselects it.
   Private Sub UserControl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Click, PictureBox1.Click, Label1.Click
     If CType(FindForm(), Dialog2).selectingMode = False Then Exit Sub
-    If che Then
+    If Selected Then
       AccessibleName = "a"
       AccessibleDefaultActionDescription = "z"
-      che = False
+      Selected = False
     Else
       AccessibleName = "b"
-      che = True
+      Selected = True
     End If
   End Sub
 

@@ -105,15 +105,15 @@ Public Class Dialog2Tests
     Using dlg = Opened(Photo("IMG_0001-one.png", 20, 20, Color.Red))
       Dim t = Thumbs(dlg)(0)
       Raise(t.PictureBox1, "OnClick", EventArgs.Empty)
-      Assert.False(t.che)
+      Assert.False(t.Selected)
       dlg.CheckBox1.Checked = False
       Assert.Equal("Selecting Mode", dlg.CheckBox1.Text)
       Raise(t.PictureBox1, "OnClick", EventArgs.Empty)
       Assert.Equal("b", t.AccessibleName)
-      Assert.True(t.che)
+      Assert.True(t.Selected)
       Raise(t.Label1, "OnClick", EventArgs.Empty)
       Assert.Equal("a", t.AccessibleName)
-      Assert.False(t.che)
+      Assert.False(t.Selected)
       dlg.CheckBox1.Checked = True
       Raise(t, "OnClick", EventArgs.Empty)
       Assert.Equal("a", t.AccessibleName)
@@ -128,7 +128,7 @@ Public Class Dialog2Tests
         Raise(t, "OnClick", EventArgs.Empty)
       Next
       Raise(dlg.FlowLayoutPanel1, "OnClick", EventArgs.Empty)
-      Assert.All(Thumbs(dlg), Sub(t) Assert.Equal({"a", "False"}, {t.AccessibleName, t.che.ToString}))
+      Assert.All(Thumbs(dlg), Sub(t) Assert.Equal({"a", "False"}, {t.AccessibleName, t.Selected.ToString}))
     End Using
   End Sub
 

@@ -46,7 +46,7 @@ Public Class Form1Tests
     Dim seen = ""
     ClickAndAnswer(main.Button2, Sub(box)
                                    Dim t = Dialog2Tests.Thumbs(box)
-                                   seen = t.Length & " thumbnails, selectingMode " & CType(box, Dialog2).selectingMode & ", " & t.Count(Function(x) x.che) & " selected"
+                                   seen = t.Length & " thumbnails, selectingMode " & CType(box, Dialog2).selectingMode & ", " & t.Count(Function(x) x.Selected) & " selected"
                                    box.Close()
                                  End Sub)
     Assert.Equal("2 thumbnails, selectingMode False, 0 selected", seen)
